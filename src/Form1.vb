@@ -40,8 +40,6 @@ Partial Public Class Form1
     ''' </summary>
     Public InfoPixcel_MatrixSize As Short
 
-    Const password As String = "YOUR_PASSWORD_HERE"
-
     'Windows フォーム デザイナで必要です。
     Private components As System.ComponentModel.IContainer
 
