@@ -221,7 +221,7 @@ Partial Public Class Form1
 
             j = 0
             ' j advances only on color lines, so Title and Original lines take no array slot.
-            For i = 0 To infoColor.Length - 1
+            For i = 0 To strsR.Length - 1
                 strs = Split(strsR(i), ",")
                 Select Case strs(0)
                     Case "Title"
