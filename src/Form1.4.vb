@@ -344,14 +344,20 @@ Partial Public Class Form1
         Application.DoEvents()
     End Sub
     ''' <summary>
-    ''' Converts and writes the RGB spinners only during an HSV edit. At any other time the spinners
-    ''' are left alone and rgb is returned as passed in.
+    ''' Converts, stores the colour in the chosen channel and writes the RGB spinners only during an
+    ''' HSV edit, so the redraw that the spinners cause shows the new colour. At any other time the
+    ''' spinners are left alone and rgb is returned as passed in.
     ''' </summary>
     Public Sub dispHSV2RGB(ByVal hsv As HsvColor, ByRef rgb As RgbColor)
         If trigger.nudH OrElse
             trigger.nudS OrElse
             trigger.nudV Then
             Call convHSV2RGB(hsv, rgb)
+            If rbtnCh1.Checked Then
+                infoPicture1.col = Color.FromArgb(rgb.R, rgb.G, rgb.B)
+            ElseIf rbtnCh2.Checked Then
+                infoPicture2.col = Color.FromArgb(rgb.R, rgb.G, rgb.B)
+            End If
             nudR.Value = rgb.R
             nudG.Value = rgb.G
             nudB.Value = rgb.B
