@@ -426,8 +426,8 @@ Partial Public Class Form1
     Private Sub btnSaveImg_Click(sender As Object, e As EventArgs) Handles btnSaveImg.Click
         ' The folder is relative to the current working directory, which can differ from the
         ' executable's folder.
-        Dim path As String = "img\"
-        path = Directory.GetCurrentDirectory() & "\" & path
+        Dim path As String = "img" & IO.Path.DirectorySeparatorChar
+        path = Directory.GetCurrentDirectory() & IO.Path.DirectorySeparatorChar & path
         If System.IO.Directory.Exists(path) = False Then
             System.IO.Directory.CreateDirectory(path)
         End If
