@@ -9,6 +9,15 @@ Public Class JobTests
         Return New Point(f.Left + f.Width \ 2, f.Top + f.Height \ 2)
     End Function
 
+    ''' <summary>Starts the program with the Ch1 marker shown in (200, 0, 0).</summary>
+    Private Shared Function StartWithRedMarker() As DaToolPls.Form1
+        Dim f = Start()
+        f.nudR.Value = 200
+        f.btnDispCh1.PerformClick()
+        Settle()
+        Return f
+    End Function
+
     Private Shared Function WorkFile(name As String) As String
         Return Path.Combine(Directory.GetCurrentDirectory(), name)
     End Function
@@ -204,10 +213,7 @@ Public Class JobTests
 
     <Fact>
     Public Sub Job11_PixelInformationShowsTheGridAroundTheMarker()
-        Dim f = Start()
-        f.nudR.Value = 200
-        f.btnDispCh1.PerformClick()
-        Settle()
+        Dim f = StartWithRedMarker()
         f.ToolStripLabel6.PerformClick()
         Assert.Equal(Red200, f.lblPx22.BackColor)
         Assert.Equal("0", f.lblPx22.Text)
@@ -224,10 +230,7 @@ Public Class JobTests
 
     <Fact>
     Public Sub Job12_PixelTableIsCopiedToTheClipboard()
-        Dim f = Start()
-        f.nudR.Value = 200
-        f.btnDispCh1.PerformClick()
-        Settle()
+        Dim f = StartWithRedMarker()
         f.ToolStripLabel6.PerformClick()
         Dim p = f.infoPicture1.posCenter
         f.btnSendInfoPixcel.PerformClick()
@@ -247,9 +250,7 @@ Public Class JobTests
 
     <Fact>
     Public Sub Job13_ImagesUnderBothMarkersAreSavedInImg()
-        Dim f = Start()
-        f.nudR.Value = 200
-        f.btnDispCh1.PerformClick()
+        Dim f = StartWithRedMarker()
         f.rbtnCh2.Checked = True
         f.nudB.Value = 200
         f.btnDispCh2.PerformClick()
