@@ -236,7 +236,7 @@ Public Class JobTests
         f.btnSendInfoPixcel.PerformClick()
         Dim rows = Clipboard.GetText().Split({vbCrLf}, StringSplitOptions.RemoveEmptyEntries)
         Assert.Equal(7, rows.Length)
-        Assert.Equal(vbTab & vbTab & (p.X - 2) & vbTab & vbTab & vbTab & (p.X - 1), rows(0).Substring(0, rows(0).IndexOf(CStr(p.X - 1)) + CStr(p.X - 1).Length))
+        Assert.StartsWith(vbTab & vbTab & (p.X - 2) & vbTab & vbTab & vbTab & (p.X - 1) & vbTab, rows(0))
         Assert.Equal(vbTab & String.Join("", Enumerable.Repeat("R" & vbTab & "G" & vbTab & "B" & vbTab, 5)).TrimEnd(), rows(1))
         Assert.Equal(p.Y & vbTab & String.Join("", Enumerable.Repeat("200" & vbTab & "0" & vbTab & "0" & vbTab, 5)), rows(4))
 
