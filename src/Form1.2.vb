@@ -164,7 +164,7 @@ Partial Public Class Form1
         cbxSaveImgCh1.Checked = True
         lbxSendInfoPixcel_Size.Items.Add("5x5")
         lbxSendInfoPixcel_Size.Items.Add("25x25")
-        lbxFileFormat.SetSelected(0, True)
+        lbxSendInfoPixcel_Size.SetSelected(0, True)
         ' This must agree with the sampled grid layout. dispPxData handles sizes whose margin
         ' (size - 5) / 2 is whole, such as the 5 and 25 offered in the list above.
         InfoPixcel_MatrixSize = 5
@@ -281,7 +281,7 @@ Partial Public Class Form1
                         total = CInt(InfoPixcel_Ch1(num_lp).RGB.R) + InfoPixcel_Ch1(num_lp).RGB.G + InfoPixcel_Ch1(num_lp).RGB.B
                         ' Labels on a darker sample (average below 128) get white text so that the
                         ' value stays readable against the sample's own colour.
-                        If (0 < total) AndAlso ((total / 3) < 128) Then
+                        If (total / 3) < 128 Then
                             lblPx(cntLbl).ForeColor = Color.White
                         Else
                             lblPx(cntLbl).ForeColor = Color.Black
@@ -316,7 +316,7 @@ Partial Public Class Form1
 
                         lblPx(cntLbl).BackColor = Color.FromArgb(InfoPixcel_Ch2(num_lp).RGB.R, InfoPixcel_Ch2(num_lp).RGB.G, InfoPixcel_Ch2(num_lp).RGB.B)
                         total = CInt(InfoPixcel_Ch2(num_lp).RGB.R) + InfoPixcel_Ch2(num_lp).RGB.G + InfoPixcel_Ch2(num_lp).RGB.B
-                        If (0 < total) AndAlso ((total / 3) < 128) Then
+                        If (total / 3) < 128 Then
                             lblPx(cntLbl).ForeColor = Color.White
                         Else
                             lblPx(cntLbl).ForeColor = Color.Black
@@ -534,6 +534,8 @@ Partial Public Class Form1
         End Select
 
         g.Dispose()
+        myBrush.Dispose()
+        If Form2.pbxImg.Image IsNot Nothing Then Form2.pbxImg.Image.Dispose()
         Form2.pbxImg.Image = bm
 
     End Sub
@@ -621,6 +623,8 @@ Partial Public Class Form1
         End Select
 
         g.Dispose()
+        myBrush.Dispose()
+        If Form3.pbxImg.Image IsNot Nothing Then Form3.pbxImg.Image.Dispose()
         Form3.pbxImg.Image = bm
     End Sub
     '------------------------------------------------------------------------------------------------------------------------------------------
@@ -752,7 +756,8 @@ Partial Public Class Form1
             ' gives h = 3, i = 3, f = 0, and the result (0, 255, 255).
             i = Math.Truncate(h)
             f = h - i
-            If (i = 0) Then
+            ' H 100 gives i = 6, the same point of the circle as 0.
+            If (i = 0 Or i = 6) Then
                 g = g * (1 - (s * (1 - f)))
                 b = b * (1 - s)
             ElseIf (i = 1) Then

@@ -378,11 +378,10 @@ Partial Public Class Form1
                 Case "rbtnCh2.Checked"
                     rbtnCh2.Checked = strs(1)
                 Case "lbxShape1"
-                    ' A saved index of -1 (nothing selected) makes SetSelected throw, while
-                    ' SelectedIndex = -1 below just clears the selection.
-                    lbxShape1.SetSelected(CInt(strs(1)), True)
+                    ' A saved index of -1 (nothing selected) just clears the selection.
+                    lbxShape1.SelectedIndex = CInt(strs(1))
                 Case "lbxShape2"
-                    lbxShape2.SetSelected(CInt(strs(1)), True)
+                    lbxShape2.SelectedIndex = CInt(strs(1))
                 Case "NumericUpDown1"
                     nudTransCh1.Value = strs(1)
                 Case "NumericUpDown2"

@@ -255,9 +255,11 @@ Partial Public Class Form1
             lbxColor.ClearSelected()
             lblMunsell.Text = ""
 
-            infoPicture1.hsv.H = Convert.ToInt16(nudH.Value)
-            infoPicture1.hsv.S = Convert.ToInt16(nudS.Value)
-            infoPicture1.hsv.V = Convert.ToInt16(nudV.Value)
+            If rbtnCh1.Checked Then
+                infoPicture1.hsv.H = Convert.ToInt16(nudH.Value)
+                infoPicture1.hsv.S = Convert.ToInt16(nudS.Value)
+                infoPicture1.hsv.V = Convert.ToInt16(nudV.Value)
+            End If
             Dim tmpHSV As HsvColor
             ' All three spinners are read, so a change to any one of them converts the full H, S,
             ' V triple.

@@ -288,8 +288,8 @@ Partial Public Class Form1
 
                 Call dispPxData(rbxInfoPx_Ch1.Checked, rbxInfoPx_Ch2.Checked, rbxInfoPx_X.Checked, rbxInfoPx_Y.Checked, rbxInfoPx_R.Checked, rbxInfoPx_G.Checked, rbxInfoPx_B.Checked)
             Else
-                ' Only the first matrixSize labels are cleared, not matrixSize squared.
-                For y = 0 To matrixSize - 1
+                ' Every label is cleared, as the grid shows 5 by 5 for either matrix size.
+                For y = 0 To lblPx.Length - 1
                     lblPx(y).Text = ""
                     lblPx(y).BackColor = SystemColors.Control
                 Next
@@ -376,14 +376,16 @@ Partial Public Class Form1
         ' Returns False only when the capture throws. pbxImg.Image then keeps the previous
         ' capture.
         GetImg = True
+        Dim bmp As Bitmap = Nothing
+        Dim g As Graphics = Nothing
         Try
 
             'Bitmapオブジェクトを生成し、PictureBox1に表示する
-            Dim bmp As New Bitmap(Screen.PrimaryScreen.Bounds.Width,
+            bmp = New Bitmap(Screen.PrimaryScreen.Bounds.Width,
                    Screen.PrimaryScreen.Bounds.Height)
 
             'Graphicsオブジェクトの作成
-            Dim g As Graphics = Graphics.FromImage(bmp)
+            g = Graphics.FromImage(bmp)
 
             ' Copies the whole primary screen, including any marker windows showing on it, into
             ' bmp at the same coordinates.
@@ -391,11 +393,14 @@ Partial Public Class Form1
                              New Point(0, 0), bmp.Size)
             'リソースを解放する
             g.Dispose()
-            ' Every call replaces the image, so later pixel reads and saves always use the latest
-            ' capture.
+            ' Every call replaces the image and releases the one before, so later pixel reads and
+            ' saves always use the latest capture.
+            If pbxImg.Image IsNot Nothing Then pbxImg.Image.Dispose()
             pbxImg.Image = bmp
 
         Catch ex As Exception
+            If g IsNot Nothing Then g.Dispose()
+            If bmp IsNot Nothing Then bmp.Dispose()
             GetImg = False
         End Try
 
@@ -462,29 +467,29 @@ Partial Public Class Form1
 
             Dim rect As New Rectangle(posTmp.X, posTmp.Y, infoPicture1.sizePicture.Width, infoPicture1.sizePicture.Height)
             ' Bitmap.Clone throws OutOfMemoryException when rect lies partly outside the capture.
-            ' The Catch swallows it and no file is written.
-            Dim bmpTmp As Bitmap = bmp.Clone(rect, bmp.PixelFormat)
+            ' The Catch then tells the user that no file is written.
+            Using bmpTmp As Bitmap = bmp.Clone(rect, bmp.PixelFormat)
 
-            ' Index 0 to 3 picks JPEG, BMP, GIF or TIFF. Any other index, including -1 when
-            ' nothing is selected, writes no file, but the copy is still disposed.
-            Select Case lbxFileFormat.SelectedIndex
-                Case 0
-                    ' The file name is the text box value plus "_Ch1" and the extension. For
-                    ' example, "shot" with JPEG gives img\shot_Ch1.jpg, and saving again under
-                    ' that name overwrites it.
-                    bmpTmp.Save(path & tbxSaveImgFileName.Text & "_Ch1.jpg", System.Drawing.Imaging.ImageFormat.Jpeg)
-                Case 1
-                    bmpTmp.Save(path & tbxSaveImgFileName.Text & "_Ch1.bmp", System.Drawing.Imaging.ImageFormat.Bmp)
-                Case 2
-                    bmpTmp.Save(path & tbxSaveImgFileName.Text & "_Ch1.gif", System.Drawing.Imaging.ImageFormat.Gif)
-                Case 3
-                    bmpTmp.Save(path & tbxSaveImgFileName.Text & "_Ch1.tif", System.Drawing.Imaging.ImageFormat.Tiff)
-            End Select
+                ' Index 0 to 3 picks JPEG, BMP, GIF or TIFF. Any other index, including -1 when
+                ' nothing is selected, writes no file. The copy is disposed even when Save throws.
+                Select Case lbxFileFormat.SelectedIndex
+                    Case 0
+                        ' The file name is the text box value plus "_Ch1" and the extension. For
+                        ' example, "shot" with JPEG gives img\shot_Ch1.jpg, and saving again under
+                        ' that name overwrites it.
+                        bmpTmp.Save(path & tbxSaveImgFileName.Text & "_Ch1.jpg", System.Drawing.Imaging.ImageFormat.Jpeg)
+                    Case 1
+                        bmpTmp.Save(path & tbxSaveImgFileName.Text & "_Ch1.bmp", System.Drawing.Imaging.ImageFormat.Bmp)
+                    Case 2
+                        bmpTmp.Save(path & tbxSaveImgFileName.Text & "_Ch1.gif", System.Drawing.Imaging.ImageFormat.Gif)
+                    Case 3
+                        bmpTmp.Save(path & tbxSaveImgFileName.Text & "_Ch1.tif", System.Drawing.Imaging.ImageFormat.Tiff)
+                End Select
 
-            Call bmpTmp.Dispose()
+            End Using
 
         Catch ex As Exception
-
+            MsgBox("Ch1の画像を保存できません。" & vbCrLf & ex.Message, MsgBoxStyle.OkOnly, "警告")
         End Try
     End Sub
     ''' <summary>
@@ -498,23 +503,23 @@ Partial Public Class Form1
             posTmp.Y = Form3.Location.Y
 
             Dim rect As New Rectangle(posTmp.X, posTmp.Y, infoPicture2.sizePicture.Width, infoPicture2.sizePicture.Height)
-            Dim bmpTmp As Bitmap = bmp.Clone(rect, bmp.PixelFormat)
+            Using bmpTmp As Bitmap = bmp.Clone(rect, bmp.PixelFormat)
 
-            Select Case lbxFileFormat.SelectedIndex
-                Case 0
-                    bmpTmp.Save(path & tbxSaveImgFileName.Text & "_Ch2.jpg", System.Drawing.Imaging.ImageFormat.Jpeg)
-                Case 1
-                    bmpTmp.Save(path & tbxSaveImgFileName.Text & "_Ch2.bmp", System.Drawing.Imaging.ImageFormat.Bmp)
-                Case 2
-                    bmpTmp.Save(path & tbxSaveImgFileName.Text & "_Ch2.gif", System.Drawing.Imaging.ImageFormat.Gif)
-                Case 3
-                    bmpTmp.Save(path & tbxSaveImgFileName.Text & "_Ch2.tif", System.Drawing.Imaging.ImageFormat.Tiff)
-            End Select
+                Select Case lbxFileFormat.SelectedIndex
+                    Case 0
+                        bmpTmp.Save(path & tbxSaveImgFileName.Text & "_Ch2.jpg", System.Drawing.Imaging.ImageFormat.Jpeg)
+                    Case 1
+                        bmpTmp.Save(path & tbxSaveImgFileName.Text & "_Ch2.bmp", System.Drawing.Imaging.ImageFormat.Bmp)
+                    Case 2
+                        bmpTmp.Save(path & tbxSaveImgFileName.Text & "_Ch2.gif", System.Drawing.Imaging.ImageFormat.Gif)
+                    Case 3
+                        bmpTmp.Save(path & tbxSaveImgFileName.Text & "_Ch2.tif", System.Drawing.Imaging.ImageFormat.Tiff)
+                End Select
 
-            Call bmpTmp.Dispose()
+            End Using
 
         Catch ex As Exception
-
+            MsgBox("Ch2の画像を保存できません。" & vbCrLf & ex.Message, MsgBoxStyle.OkOnly, "警告")
         End Try
     End Sub
 

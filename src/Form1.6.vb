@@ -321,9 +321,11 @@ Partial Public Class Form1
         lbxColor.ClearSelected()
         lblMunsell.Text = ""
 
-        infoPicture1.hsv.H = Convert.ToInt16(nudH.Value)
-        infoPicture1.hsv.S = Convert.ToInt16(nudS.Value)
-        infoPicture1.hsv.V = Convert.ToInt16(nudV.Value)
+        If rbtnCh1.Checked = True Then
+            infoPicture1.hsv.H = Convert.ToInt16(nudH.Value)
+            infoPicture1.hsv.S = Convert.ToInt16(nudS.Value)
+            infoPicture1.hsv.V = Convert.ToInt16(nudV.Value)
+        End If
 
         Dim tmpHSV As HsvColor
         Dim tmpRGB As RgbColor

@@ -37,6 +37,7 @@ Public Class JobTests
         f.nudSizeXCh1.Value = 150
         f.cbxDiscrimination.Checked = True
         f.lbxShape1.SelectedIndex = 2
+        f.lbxShape2.SelectedIndex = -1
         f.tbxSaveImgFileName.Text = "shot"
         f.btnEnd.PerformClick()
         Dim cnf As String = WorkFile("tcf.cnf")
@@ -46,7 +47,7 @@ Public Class JobTests
         f.Show()
         Assert.Equal(150D, f.nudSizeXCh1.Value)
         Assert.True(f.cbxDiscrimination.Checked)
-        Assert.Equal(2, f.lbxShape1.SelectedIndex)
+        Assert.Equal({2, -1}, {f.lbxShape1.SelectedIndex, f.lbxShape2.SelectedIndex})
         Assert.Equal("shot", f.tbxSaveImgFileName.Text)
 
         Assert.Equal("再起動してください。", Answer(Sub() f.btnResetSystem.PerformClick()))
@@ -115,11 +116,12 @@ Public Class JobTests
         Assert.True(f.btnDispCh2.Enabled)
         Assert.Equal({0D, 0D, 0D}, {f.nudR.Value, f.nudG.Value, f.nudB.Value})
         f.nudB.Value = 150
+        f.nudH.Value = 50
         f.rbtnCh1.Checked = True
         Assert.Equal({200D, 0D, 0D, 0D, 100D, 78D}, {f.nudR.Value, f.nudG.Value, f.nudB.Value, f.nudH.Value, f.nudS.Value, f.nudV.Value})
         f.rbtnCh2.Checked = True
-        Assert.Equal({0D, 0D, 150D, 67D, 100D, 59D}, {f.nudR.Value, f.nudG.Value, f.nudB.Value, f.nudH.Value, f.nudS.Value, f.nudV.Value})
-        Assert.Equal(Color.FromArgb(0, 0, 150), f.infoPicture2.col)
+        Assert.Equal({0D, 150D, 150D, 50D, 100D, 59D}, {f.nudR.Value, f.nudG.Value, f.nudB.Value, f.nudH.Value, f.nudS.Value, f.nudV.Value})
+        Assert.Equal(Color.FromArgb(0, 150, 150), f.infoPicture2.col)
         Assert.Equal(Red200, f.infoPicture1.col)
     End Sub
 
@@ -223,7 +225,9 @@ Public Class JobTests
         f.rbxInfoPx_X.Checked = True
         Dim x As Integer = f.infoPicture1.posCenter.X
         Assert.Equal({(x - 2).ToString("X"), x.ToString("X")}, {f.lblPx00.Text, f.lblPx22.Text})
+        Dim capture As Image = f.pbxImg.Image
         ClickOn(f.lblMoveRightCh1)
+        Assert.Throws(Of ArgumentException)(Function() capture.Width)
         Assert.Equal((x + 1).ToString("X"), f.lblPx22.Text)
         Assert.Equal("[X:" & (x + 1).ToString("X") & "]", f.lblPxPosX.Text)
     End Sub
@@ -266,6 +270,10 @@ Public Class JobTests
                 Assert.InRange(Math.Abs(CInt(c.R) - saved.Col.R) + Math.Abs(CInt(c.G) - saved.Col.G) + Math.Abs(CInt(c.B) - saved.Col.B), 0, 12)
             End Using
         Next
+
+        Forms.Form3.Left = Screen.PrimaryScreen.Bounds.Right - 50
+        Settle()
+        Assert.StartsWith("Ch2の画像を保存できません。", Answer(Sub() f.btnSaveImg.PerformClick()))
     End Sub
 
     <Fact>
