@@ -206,7 +206,7 @@ Partial Public Class Form1
         MsgBox("再起動してください。", vbOKOnly, "")
     End Sub
 
-    Private Sub Button6_Click(sender As Object, e As EventArgs) Handles btnCSV2COL.Click
+    Private Sub btnCSV2COL_Click(sender As Object, e As EventArgs) Handles btnCSV2COL.Click
         Dim path As String
         OpenFileDialog1.Title = "色データファイルを指定する"
         OpenFileDialog1.AddExtension = True

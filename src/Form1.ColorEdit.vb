@@ -216,7 +216,7 @@ Partial Public Class Form1
     '------------------------------------------------
     '    区別　表示制御
     '------------------------------------------------
-    Private Sub discrimination_CheckedChanged(sender As Object, e As EventArgs) Handles cbxDiscrimination.CheckedChanged
+    Private Sub cbxDiscrimination_CheckedChanged(sender As Object, e As EventArgs) Handles cbxDiscrimination.CheckedChanged
         Call dispLblDiscrimination()
     End Sub
     Public Sub dispLblDiscrimination()
@@ -464,7 +464,7 @@ Partial Public Class Form1
             trigger.rbtnCh2 = False
         End If
     End Sub
-    Private Sub btnSaveInfoColor_Click(sender As Object, e As EventArgs) Handles btnEntryCustomColor.Click
+    Private Sub btnEntryCustomColor_Click(sender As Object, e As EventArgs) Handles btnEntryCustomColor.Click
         ' Names must be non-empty and unique across both original and custom entries, because
         ' removal from the list box and the delete search both go by name.
         If "" = tbxColorCustomName.Text Then
@@ -575,7 +575,7 @@ Partial Public Class Form1
 
     End Sub
 
-    Private Sub Button3_Click(sender As Object, e As EventArgs) Handles btnDelLoadData.Click
+    Private Sub btnDelLoadData_Click(sender As Object, e As EventArgs) Handles btnDelLoadData.Click
         Dim Index As Int16
         ' An empty title lets the original palette be loaded again, see Button1_Click_2.
         lblColorTitle.Text = ""
@@ -636,7 +636,7 @@ Partial Public Class Form1
 
     Private Sub Button2_Click_2(sender As Object, e As EventArgs) Handles Button2.Click
         Try
-            ' Custom data can be loaded only once. Loading again is blocked until Button3_Click
+            ' Custom data can be loaded only once. Loading again is blocked until btnDelLoadData_Click
             ' resets the count.
             If 0 < infoColor_Custom_Index Then
                 MsgBox("既にカスタムデータは、読みだしています。", MsgBoxStyle.OkOnly, "警告")

@@ -345,7 +345,7 @@ Partial Public Class Form1
     '------------------------------------------------------------------------------------------------------------------------------------------
     'Disp Channel1
     '------------------------------------------------------------------------------------------------------------------------------------------
-    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles btnDispCh1.Click
+    Private Sub btnDispCh1_Click(sender As Object, e As EventArgs) Handles btnDispCh1.Click
         If (Form2.Visible) Then
             Form2.Visible = False
             btnDispCh1.Text = "表示"
@@ -557,7 +557,7 @@ Partial Public Class Form1
     '------------------------------------------------------------------------------------------------------------------------------------------
     'Disp Channel2
     '------------------------------------------------------------------------------------------------------------------------------------------
-    Private Sub Button2_Click(sender As Object, e As EventArgs) Handles btnDispCh2.Click
+    Private Sub btnDispCh2_Click(sender As Object, e As EventArgs) Handles btnDispCh2.Click
         If (Form3.Visible) Then
             Form3.Visible = False
             btnDispCh2.Text = "表示"
@@ -648,14 +648,14 @@ Partial Public Class Form1
     '------------------------------------------------------------------------------------------------------------------------------------------
 
     '------------------------------------------------------------------------------------------------------------------------------------------
-    Private Sub NumericUpDown1_ValueChanged(sender As Object, e As EventArgs) Handles nudTransCh1.ValueChanged
+    Private Sub nudTransCh1_ValueChanged(sender As Object, e As EventArgs) Handles nudTransCh1.ValueChanged
         nudTransCh1.Enabled = False
         ' This converts percent to Opacity: 100 gives 1.0 (opaque) and 40 gives 0.4.
         Form2.Opacity = 0.01 * nudTransCh1.Value
         nudTransCh1.Enabled = True
     End Sub
     '------------------------------------------------------------------------------------------------------------------------------------------
-    Private Sub NumericUpDown2_ValueChanged(sender As Object, e As EventArgs) Handles nudTransCh2.ValueChanged
+    Private Sub nudTransCh2_ValueChanged(sender As Object, e As EventArgs) Handles nudTransCh2.ValueChanged
         nudTransCh2.Enabled = False
         Form3.Opacity = 0.01 * nudTransCh2.Value
         nudTransCh2.Enabled = True

@@ -26,7 +26,7 @@ Public Class Form2
 
     End Sub
 
-    Private Sub Form1_MouseDown(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles pbxImg.MouseDown, Me.MouseDown
+    Private Sub Form2_MouseDown(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles pbxImg.MouseDown, Me.MouseDown
         'MouseDownイベントハンドラ
         If (e.Button And MouseButtons.Left) = MouseButtons.Left Then
             ' The offset is relative to whichever control got the press; the mouse capture keeps
@@ -35,7 +35,7 @@ Public Class Form2
         End If
     End Sub
 
-    Private Sub Form1_MouseMove(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles pbxImg.MouseMove, Me.MouseMove
+    Private Sub Form2_MouseMove(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles pbxImg.MouseMove, Me.MouseMove
         'MouseMoveイベントハンドラ
         If (e.Button And MouseButtons.Left) = MouseButtons.Left Then
             ' Shifting by the cursor's drift from the grab point keeps the cursor fixed on the

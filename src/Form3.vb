@@ -23,7 +23,7 @@ Public Class Form3
 
 
     ' マウスのボタンが押されたとき
-    Private Sub Form1_MouseDown(
+    Private Sub Form3_MouseDown(
         sender As System.Object,
         e As System.Windows.Forms.MouseEventArgs
     ) Handles MyBase.MouseDown, pbxImg.MouseDown
@@ -38,7 +38,7 @@ Public Class Form3
     End Sub
 
     ' マウスが動いたとき
-    Private Sub Form1_MouseMove(
+    Private Sub Form3_MouseMove(
         sender As System.Object,
         e As System.Windows.Forms.MouseEventArgs
     ) Handles MyBase.MouseMove, pbxImg.MouseMove
