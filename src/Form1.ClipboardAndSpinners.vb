@@ -189,7 +189,7 @@ Partial Public Class Form1
 
     End Sub
 
-    Private Sub ToolStripLabel4_Click(sender As Object, e As EventArgs) Handles ToolStripLabel4.Click
+    Private Sub tslHelp_Click(sender As Object, e As EventArgs) Handles tslHelp.Click
         MsgBox(infoLicense.softWareName & vbCrLf & "Ver." & infoLicense.Ver & vbCrLf & infoLicense.copyLight, vbOKOnly, "")
     End Sub
 

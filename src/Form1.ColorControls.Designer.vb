@@ -30,7 +30,7 @@ Partial Class Form1
     Friend WithEvents Label9 As Label
     Friend WithEvents lblColorTitle As Label
     Friend WithEvents ToolStrip1 As ToolStrip
-    Friend WithEvents ToolStripLabel2 As ToolStripLabel
+    Friend WithEvents tslCustomColor As ToolStripLabel
     Friend WithEvents gbxColorData As GroupBox
     Friend WithEvents gbxCustomColor As GroupBox
     Friend WithEvents Label10 As Label
@@ -47,17 +47,17 @@ Partial Class Form1
     Friend WithEvents btnDelLoadData As Button
     Friend WithEvents gbxSetting As GroupBox
     Friend WithEvents cbxLoadAuto As CheckBox
-    Friend WithEvents Button1 As Button
+    Friend WithEvents btnLoadOriginalData As Button
     Friend WithEvents OpenFileDialog1 As OpenFileDialog
     Friend WithEvents lblPathCustomData As Label
-    Friend WithEvents Button2 As Button
+    Friend WithEvents btnLoadCustomData As Button
     Friend WithEvents lblPathOriginalData As Label
-    Friend WithEvents ToolStripLabel4 As ToolStripLabel
-    Friend WithEvents ToolStripLabel3 As ToolStripLabel
-    Friend WithEvents Button3 As Button
+    Friend WithEvents tslHelp As ToolStripLabel
+    Friend WithEvents tslSetting As ToolStripLabel
+    Friend WithEvents btnEnd_Setting As Button
     Friend WithEvents btnEnd As Button
-    Friend WithEvents ToolStripLabel5 As ToolStripLabel
+    Friend WithEvents tslInfoPosition As ToolStripLabel
     Friend WithEvents gbxInfoPosition As GroupBox
-    Friend WithEvents Button5 As Button
+    Friend WithEvents btnEnd_InfoPosition As Button
     Friend WithEvents Label14 As Label
 End Class

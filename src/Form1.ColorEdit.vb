@@ -366,7 +366,7 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Private Sub ToolStripLabel2_Click(sender As Object, e As EventArgs) Handles ToolStripLabel2.Click
+    Private Sub tslCustomColor_Click(sender As Object, e As EventArgs) Handles tslCustomColor.Click
         ' Custom mode makes ChangeR and its siblings keep lblCustomRGB in step with the channel
         ' colour.
         exeMode.CustomColor = True
@@ -577,7 +577,7 @@ Partial Public Class Form1
 
     Private Sub btnDelLoadData_Click(sender As Object, e As EventArgs) Handles btnDelLoadData.Click
         Dim Index As Int16
-        ' An empty title lets the original palette be loaded again, see Button1_Click_2.
+        ' An empty title lets the original palette be loaded again, see btnLoadOriginalData_Click.
         lblColorTitle.Text = ""
         lbxColor.Items.Clear()
         infoColor_Org_Index = 0
@@ -592,7 +592,7 @@ Partial Public Class Form1
         Next
     End Sub
 
-    Private Sub Button1_Click_2(sender As Object, e As EventArgs) Handles Button1.Click
+    Private Sub btnLoadOriginalData_Click(sender As Object, e As EventArgs) Handles btnLoadOriginalData.Click
         Try
             ' Load order is fixed. Originals load only into an empty state and only before any
             ' custom data, because custom rows sit after infoColor_Org_Index in the list.
@@ -634,7 +634,7 @@ Partial Public Class Form1
         End Try
     End Sub
 
-    Private Sub Button2_Click_2(sender As Object, e As EventArgs) Handles Button2.Click
+    Private Sub btnLoadCustomData_Click(sender As Object, e As EventArgs) Handles btnLoadCustomData.Click
         Try
             ' Custom data can be loaded only once. Loading again is blocked until btnDelLoadData_Click
             ' resets the count.
@@ -670,7 +670,7 @@ Partial Public Class Form1
 
     End Sub
 
-    Private Sub ToolStripLabel3_Click(sender As Object, e As EventArgs) Handles ToolStripLabel3.Click
+    Private Sub tslSetting_Click(sender As Object, e As EventArgs) Handles tslSetting.Click
         gbxSetting.Location = New Point(12, 28)
         gbxCustomColor.Location = New Point(800, 28)
         gbxInfoPosition.Location = New Point(800, 28)
@@ -678,7 +678,7 @@ Partial Public Class Form1
         gbxSaveImg.Location = New Point(800, 28)
     End Sub
 
-    Private Sub Button3_Click_1(sender As Object, e As EventArgs) Handles Button3.Click
+    Private Sub btnEnd_Setting_Click(sender As Object, e As EventArgs) Handles btnEnd_Setting.Click
         gbxSetting.Location = New Point(800, 28)
     End Sub
 
@@ -686,7 +686,7 @@ Partial Public Class Form1
         Me.Close()
     End Sub
 
-    Private Sub ToolStripLabel5_Click(sender As Object, e As EventArgs) Handles ToolStripLabel5.Click
+    Private Sub tslInfoPosition_Click(sender As Object, e As EventArgs) Handles tslInfoPosition.Click
         gbxGetPixcelInfo.Location = New Point(800, 28)
         gbxInfoPosition.Location = New Point(12, 28)
         gbxCustomColor.Location = New Point(800, 28)
@@ -694,7 +694,7 @@ Partial Public Class Form1
         gbxSaveImg.Location = New Point(800, 28)
     End Sub
 
-    Private Sub Button5_Click(sender As Object, e As EventArgs) Handles Button5.Click
+    Private Sub btnEnd_InfoPosition_Click(sender As Object, e As EventArgs) Handles btnEnd_InfoPosition.Click
         gbxInfoPosition.Location = New Point(800, 28)
         gbxColorData.Location = New Point(12, 28)
         gbxCustomColor.Location = New Point(800, 28)

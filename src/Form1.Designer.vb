@@ -49,12 +49,12 @@ Partial Class Form1
         Me.Label9 = New System.Windows.Forms.Label()
         Me.lblColorTitle = New System.Windows.Forms.Label()
         Me.ToolStrip1 = New System.Windows.Forms.ToolStrip()
-        Me.ToolStripLabel2 = New System.Windows.Forms.ToolStripLabel()
-        Me.ToolStripLabel4 = New System.Windows.Forms.ToolStripLabel()
-        Me.ToolStripLabel3 = New System.Windows.Forms.ToolStripLabel()
-        Me.ToolStripLabel5 = New System.Windows.Forms.ToolStripLabel()
-        Me.ToolStripLabel6 = New System.Windows.Forms.ToolStripLabel()
-        Me.ToolStripLabel1 = New System.Windows.Forms.ToolStripLabel()
+        Me.tslCustomColor = New System.Windows.Forms.ToolStripLabel()
+        Me.tslHelp = New System.Windows.Forms.ToolStripLabel()
+        Me.tslSetting = New System.Windows.Forms.ToolStripLabel()
+        Me.tslInfoPosition = New System.Windows.Forms.ToolStripLabel()
+        Me.tslGetPixcelInfo = New System.Windows.Forms.ToolStripLabel()
+        Me.tslSaveImg = New System.Windows.Forms.ToolStripLabel()
         Me.gbxColorData = New System.Windows.Forms.GroupBox()
         Me.nudV = New DaToolPls.NumUD()
         Me.nudS = New DaToolPls.NumUD()
@@ -79,11 +79,11 @@ Partial Class Form1
         Me.Label23 = New System.Windows.Forms.Label()
         Me.lbxSendInfoPixcel_Size = New System.Windows.Forms.ListBox()
         Me.btnResetSystem = New System.Windows.Forms.Button()
-        Me.Button3 = New System.Windows.Forms.Button()
+        Me.btnEnd_Setting = New System.Windows.Forms.Button()
         Me.lblPathCustomData = New System.Windows.Forms.Label()
-        Me.Button2 = New System.Windows.Forms.Button()
+        Me.btnLoadCustomData = New System.Windows.Forms.Button()
         Me.lblPathOriginalData = New System.Windows.Forms.Label()
-        Me.Button1 = New System.Windows.Forms.Button()
+        Me.btnLoadOriginalData = New System.Windows.Forms.Button()
         Me.cbxLoadAuto = New System.Windows.Forms.CheckBox()
         Me.OpenFileDialog1 = New System.Windows.Forms.OpenFileDialog()
         Me.btnEnd = New System.Windows.Forms.Button()
@@ -109,7 +109,7 @@ Partial Class Form1
         Me.tbxPosCh1Y = New System.Windows.Forms.TextBox()
         Me.Label18 = New System.Windows.Forms.Label()
         Me.tbxPosCh1X = New System.Windows.Forms.TextBox()
-        Me.Button5 = New System.Windows.Forms.Button()
+        Me.btnEnd_InfoPosition = New System.Windows.Forms.Button()
         Me.gbxGetPixcelInfo = New System.Windows.Forms.GroupBox()
         Me.rbxInfoPx_Ch2 = New System.Windows.Forms.RadioButton()
         Me.rbxInfoPx_Ch1 = New System.Windows.Forms.RadioButton()
@@ -156,7 +156,7 @@ Partial Class Form1
         Me.cbxSaveImgCh2 = New System.Windows.Forms.CheckBox()
         Me.cbxSaveImgCh1 = New System.Windows.Forms.CheckBox()
         Me.btnSaveImg = New System.Windows.Forms.Button()
-        Me.Button4 = New System.Windows.Forms.Button()
+        Me.btnEnd_SaveImg = New System.Windows.Forms.Button()
         Me.tbxSaveImgFileName = New System.Windows.Forms.TextBox()
         Me.lbxFileFormat = New System.Windows.Forms.ListBox()
         Me.GroupBox1 = New System.Windows.Forms.GroupBox()
@@ -573,50 +573,50 @@ Partial Class Form1
         '
         'ToolStrip1
         '
-        Me.ToolStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripLabel2, Me.ToolStripLabel4, Me.ToolStripLabel3, Me.ToolStripLabel5, Me.ToolStripLabel6, Me.ToolStripLabel1})
+        Me.ToolStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.tslCustomColor, Me.tslHelp, Me.tslSetting, Me.tslInfoPosition, Me.tslGetPixcelInfo, Me.tslSaveImg})
         Me.ToolStrip1.Location = New System.Drawing.Point(0, 0)
         Me.ToolStrip1.Name = "ToolStrip1"
         Me.ToolStrip1.Size = New System.Drawing.Size(499, 25)
         Me.ToolStrip1.TabIndex = 30
         Me.ToolStrip1.Text = "ToolStrip1"
         '
-        'ToolStripLabel2
+        'tslCustomColor
         '
-        Me.ToolStripLabel2.Name = "ToolStripLabel2"
-        Me.ToolStripLabel2.Size = New System.Drawing.Size(87, 22)
-        Me.ToolStripLabel2.Text = "[カスタム色管理]"
+        Me.tslCustomColor.Name = "tslCustomColor"
+        Me.tslCustomColor.Size = New System.Drawing.Size(87, 22)
+        Me.tslCustomColor.Text = "[カスタム色管理]"
         '
-        'ToolStripLabel4
+        'tslHelp
         '
-        Me.ToolStripLabel4.Alignment = System.Windows.Forms.ToolStripItemAlignment.Right
-        Me.ToolStripLabel4.Name = "ToolStripLabel4"
-        Me.ToolStripLabel4.Size = New System.Drawing.Size(36, 22)
-        Me.ToolStripLabel4.Text = "ヘルプ"
+        Me.tslHelp.Alignment = System.Windows.Forms.ToolStripItemAlignment.Right
+        Me.tslHelp.Name = "tslHelp"
+        Me.tslHelp.Size = New System.Drawing.Size(36, 22)
+        Me.tslHelp.Text = "ヘルプ"
         '
-        'ToolStripLabel3
+        'tslSetting
         '
-        Me.ToolStripLabel3.Alignment = System.Windows.Forms.ToolStripItemAlignment.Right
-        Me.ToolStripLabel3.Name = "ToolStripLabel3"
-        Me.ToolStripLabel3.Size = New System.Drawing.Size(31, 22)
-        Me.ToolStripLabel3.Text = "設定"
+        Me.tslSetting.Alignment = System.Windows.Forms.ToolStripItemAlignment.Right
+        Me.tslSetting.Name = "tslSetting"
+        Me.tslSetting.Size = New System.Drawing.Size(31, 22)
+        Me.tslSetting.Text = "設定"
         '
-        'ToolStripLabel5
+        'tslInfoPosition
         '
-        Me.ToolStripLabel5.Name = "ToolStripLabel5"
-        Me.ToolStripLabel5.Size = New System.Drawing.Size(90, 22)
-        Me.ToolStripLabel5.Text = "[座標 精密設定]"
+        Me.tslInfoPosition.Name = "tslInfoPosition"
+        Me.tslInfoPosition.Size = New System.Drawing.Size(90, 22)
+        Me.tslInfoPosition.Text = "[座標 精密設定]"
         '
-        'ToolStripLabel6
+        'tslGetPixcelInfo
         '
-        Me.ToolStripLabel6.Name = "ToolStripLabel6"
-        Me.ToolStripLabel6.Size = New System.Drawing.Size(101, 22)
-        Me.ToolStripLabel6.Text = "[ピクセル情報取得]"
+        Me.tslGetPixcelInfo.Name = "tslGetPixcelInfo"
+        Me.tslGetPixcelInfo.Size = New System.Drawing.Size(101, 22)
+        Me.tslGetPixcelInfo.Text = "[ピクセル情報取得]"
         '
-        'ToolStripLabel1
+        'tslSaveImg
         '
-        Me.ToolStripLabel1.Name = "ToolStripLabel1"
-        Me.ToolStripLabel1.Size = New System.Drawing.Size(63, 22)
-        Me.ToolStripLabel1.Text = "[画像保存]"
+        Me.tslSaveImg.Name = "tslSaveImg"
+        Me.tslSaveImg.Size = New System.Drawing.Size(63, 22)
+        Me.tslSaveImg.Text = "[画像保存]"
         '
         'gbxColorData
         '
@@ -786,11 +786,11 @@ Partial Class Form1
         Me.gbxSetting.Controls.Add(Me.lbxSendInfoPixcel_Size)
         Me.gbxSetting.Controls.Add(Me.btnDelLoadData)
         Me.gbxSetting.Controls.Add(Me.btnResetSystem)
-        Me.gbxSetting.Controls.Add(Me.Button3)
+        Me.gbxSetting.Controls.Add(Me.btnEnd_Setting)
         Me.gbxSetting.Controls.Add(Me.lblPathCustomData)
-        Me.gbxSetting.Controls.Add(Me.Button2)
+        Me.gbxSetting.Controls.Add(Me.btnLoadCustomData)
         Me.gbxSetting.Controls.Add(Me.lblPathOriginalData)
-        Me.gbxSetting.Controls.Add(Me.Button1)
+        Me.gbxSetting.Controls.Add(Me.btnLoadOriginalData)
         Me.gbxSetting.Controls.Add(Me.cbxLoadAuto)
         Me.gbxSetting.Location = New System.Drawing.Point(693, 380)
         Me.gbxSetting.Name = "gbxSetting"
@@ -865,14 +865,14 @@ Partial Class Form1
         Me.btnResetSystem.Text = "初期設定に戻す"
         Me.btnResetSystem.UseVisualStyleBackColor = True
         '
-        'Button3
+        'btnEnd_Setting
         '
-        Me.Button3.Location = New System.Drawing.Point(353, 206)
-        Me.Button3.Name = "Button3"
-        Me.Button3.Size = New System.Drawing.Size(40, 25)
-        Me.Button3.TabIndex = 38
-        Me.Button3.Text = "戻る"
-        Me.Button3.UseVisualStyleBackColor = True
+        Me.btnEnd_Setting.Location = New System.Drawing.Point(353, 206)
+        Me.btnEnd_Setting.Name = "btnEnd_Setting"
+        Me.btnEnd_Setting.Size = New System.Drawing.Size(40, 25)
+        Me.btnEnd_Setting.TabIndex = 38
+        Me.btnEnd_Setting.Text = "戻る"
+        Me.btnEnd_Setting.UseVisualStyleBackColor = True
         '
         'lblPathCustomData
         '
@@ -883,14 +883,14 @@ Partial Class Form1
         Me.lblPathCustomData.TabIndex = 37
         Me.lblPathCustomData.Text = "Custom"
         '
-        'Button2
+        'btnLoadCustomData
         '
-        Me.Button2.Location = New System.Drawing.Point(22, 111)
-        Me.Button2.Name = "Button2"
-        Me.Button2.Size = New System.Drawing.Size(126, 34)
-        Me.Button2.TabIndex = 36
-        Me.Button2.Text = "カスタムデータ指定"
-        Me.Button2.UseVisualStyleBackColor = True
+        Me.btnLoadCustomData.Location = New System.Drawing.Point(22, 111)
+        Me.btnLoadCustomData.Name = "btnLoadCustomData"
+        Me.btnLoadCustomData.Size = New System.Drawing.Size(126, 34)
+        Me.btnLoadCustomData.TabIndex = 36
+        Me.btnLoadCustomData.Text = "カスタムデータ指定"
+        Me.btnLoadCustomData.UseVisualStyleBackColor = True
         '
         'lblPathOriginalData
         '
@@ -901,14 +901,14 @@ Partial Class Form1
         Me.lblPathOriginalData.TabIndex = 35
         Me.lblPathOriginalData.Text = "Original"
         '
-        'Button1
+        'btnLoadOriginalData
         '
-        Me.Button1.Location = New System.Drawing.Point(20, 57)
-        Me.Button1.Name = "Button1"
-        Me.Button1.Size = New System.Drawing.Size(128, 34)
-        Me.Button1.TabIndex = 11
-        Me.Button1.Text = "オリジナルデータ指定"
-        Me.Button1.UseVisualStyleBackColor = True
+        Me.btnLoadOriginalData.Location = New System.Drawing.Point(20, 57)
+        Me.btnLoadOriginalData.Name = "btnLoadOriginalData"
+        Me.btnLoadOriginalData.Size = New System.Drawing.Size(128, 34)
+        Me.btnLoadOriginalData.TabIndex = 11
+        Me.btnLoadOriginalData.Text = "オリジナルデータ指定"
+        Me.btnLoadOriginalData.UseVisualStyleBackColor = True
         '
         'cbxLoadAuto
         '
@@ -956,7 +956,7 @@ Partial Class Form1
         Me.gbxInfoPosition.Controls.Add(Me.tbxPosCh1Y)
         Me.gbxInfoPosition.Controls.Add(Me.Label18)
         Me.gbxInfoPosition.Controls.Add(Me.tbxPosCh1X)
-        Me.gbxInfoPosition.Controls.Add(Me.Button5)
+        Me.gbxInfoPosition.Controls.Add(Me.btnEnd_InfoPosition)
         Me.gbxInfoPosition.Location = New System.Drawing.Point(93, 380)
         Me.gbxInfoPosition.Name = "gbxInfoPosition"
         Me.gbxInfoPosition.Size = New System.Drawing.Size(215, 234)
@@ -1165,14 +1165,14 @@ Partial Class Form1
         Me.tbxPosCh1X.TabIndex = 41
         Me.tbxPosCh1X.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
-        'Button5
+        'btnEnd_InfoPosition
         '
-        Me.Button5.Location = New System.Drawing.Point(6, 176)
-        Me.Button5.Name = "Button5"
-        Me.Button5.Size = New System.Drawing.Size(40, 25)
-        Me.Button5.TabIndex = 41
-        Me.Button5.Text = "戻る"
-        Me.Button5.UseVisualStyleBackColor = True
+        Me.btnEnd_InfoPosition.Location = New System.Drawing.Point(6, 176)
+        Me.btnEnd_InfoPosition.Name = "btnEnd_InfoPosition"
+        Me.btnEnd_InfoPosition.Size = New System.Drawing.Size(40, 25)
+        Me.btnEnd_InfoPosition.TabIndex = 41
+        Me.btnEnd_InfoPosition.Text = "戻る"
+        Me.btnEnd_InfoPosition.UseVisualStyleBackColor = True
         '
         'gbxGetPixcelInfo
         '
@@ -1633,7 +1633,7 @@ Partial Class Form1
         Me.gbxSaveImg.Controls.Add(Me.cbxSaveImgCh2)
         Me.gbxSaveImg.Controls.Add(Me.cbxSaveImgCh1)
         Me.gbxSaveImg.Controls.Add(Me.btnSaveImg)
-        Me.gbxSaveImg.Controls.Add(Me.Button4)
+        Me.gbxSaveImg.Controls.Add(Me.btnEnd_SaveImg)
         Me.gbxSaveImg.Controls.Add(Me.tbxSaveImgFileName)
         Me.gbxSaveImg.Controls.Add(Me.lbxFileFormat)
         Me.gbxSaveImg.Location = New System.Drawing.Point(829, 28)
@@ -1699,14 +1699,14 @@ Partial Class Form1
         Me.btnSaveImg.Text = "撮影実行"
         Me.btnSaveImg.UseVisualStyleBackColor = True
         '
-        'Button4
+        'btnEnd_SaveImg
         '
-        Me.Button4.Location = New System.Drawing.Point(169, 208)
-        Me.Button4.Name = "Button4"
-        Me.Button4.Size = New System.Drawing.Size(40, 25)
-        Me.Button4.TabIndex = 36
-        Me.Button4.Text = "戻る"
-        Me.Button4.UseVisualStyleBackColor = True
+        Me.btnEnd_SaveImg.Location = New System.Drawing.Point(169, 208)
+        Me.btnEnd_SaveImg.Name = "btnEnd_SaveImg"
+        Me.btnEnd_SaveImg.Size = New System.Drawing.Size(40, 25)
+        Me.btnEnd_SaveImg.TabIndex = 36
+        Me.btnEnd_SaveImg.Text = "戻る"
+        Me.btnEnd_SaveImg.UseVisualStyleBackColor = True
         '
         'tbxSaveImgFileName
         '

@@ -408,7 +408,7 @@ Partial Public Class Form1
 
     '    ''--------------------------------------------------------------------------------
 
-    Private Sub ToolStripLabel6_Click(sender As Object, e As EventArgs) Handles ToolStripLabel6.Click
+    Private Sub tslGetPixcelInfo_Click(sender As Object, e As EventArgs) Handles tslGetPixcelInfo.Click
         exeMode.getPicxelInfo = True
         ' A panel placed at (800, 28) is treated as hidden. Showing one panel means moving it into
         ' view and moving the others to that point.
@@ -523,7 +523,7 @@ Partial Public Class Form1
         End Try
     End Sub
 
-    Private Sub ToolStripLabel1_Click(sender As Object, e As EventArgs) Handles ToolStripLabel1.Click
+    Private Sub tslSaveImg_Click(sender As Object, e As EventArgs) Handles tslSaveImg.Click
         gbxSaveImg.Location = New Point(12, 28)
         gbxGetPixcelInfo.Location = New Point(800, 28)
         gbxCustomColor.Location = New Point(800, 28)
@@ -531,7 +531,7 @@ Partial Public Class Form1
         gbxInfoPosition.Location = New Point(800, 28)
     End Sub
 
-    Private Sub Button4_Click(sender As Object, e As EventArgs) Handles Button4.Click
+    Private Sub btnEnd_SaveImg_Click(sender As Object, e As EventArgs) Handles btnEnd_SaveImg.Click
         gbxSaveImg.Location = New Point(800, 28)
     End Sub
 

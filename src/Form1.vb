@@ -54,17 +54,17 @@ Partial Public Class Form1
     Friend WithEvents lblPx10 As Label
     Friend WithEvents lblPx00 As Label
     Friend WithEvents pbxImg As PictureBox
-    Friend WithEvents ToolStripLabel6 As ToolStripLabel
+    Friend WithEvents tslGetPixcelInfo As ToolStripLabel
     Friend WithEvents btngbxGetPixcelInfo_End As Button
     Friend WithEvents btnResetSystem As Button
     Friend WithEvents gbxSaveImg As GroupBox
     Friend WithEvents lbxFileFormat As ListBox
     Friend WithEvents tbxSaveImgFileName As TextBox
     Friend WithEvents btnSaveImg As Button
-    Friend WithEvents Button4 As Button
+    Friend WithEvents btnEnd_SaveImg As Button
     Friend WithEvents cbxSaveImgCh2 As CheckBox
     Friend WithEvents cbxSaveImgCh1 As CheckBox
-    Friend WithEvents ToolStripLabel1 As ToolStripLabel
+    Friend WithEvents tslSaveImg As ToolStripLabel
     Friend WithEvents Label22 As Label
     Friend WithEvents btnSendInfoPixcel As Button
     Friend WithEvents lbxSendInfoPixcel_Size As ListBox

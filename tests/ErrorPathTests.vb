@@ -27,7 +27,7 @@ Public Class ErrorPathTests
         Assert.False(f.loadColorData_expand(Custom, msg))
         Assert.Equal("既に、カスタムデータは読み出されています。", msg)
         Assert.Equal({"A"}, f.lbxColor.Items.Cast(Of String)())
-        Assert.Equal("既にカスタムデータは、読みだしています。", Answer(Sub() f.Button2.PerformClick()))
+        Assert.Equal("既にカスタムデータは、読みだしています。", Answer(Sub() f.btnLoadCustomData.PerformClick()))
     End Sub
 
     <Fact>

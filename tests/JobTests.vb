@@ -141,7 +141,7 @@ Public Class JobTests
         Assert.Equal(Color.FromArgb(128, 128, 128), f.infoPicture1.col)
         f.lbxColor.SelectedIndex = 0
         Assert.Equal("5R414", f.lblMunsell.Text)
-        Assert.StartsWith("既にデータは、読みだしています。", Answer(Sub() f.Button1.PerformClick()))
+        Assert.StartsWith("既にデータは、読みだしています。", Answer(Sub() f.btnLoadOriginalData.PerformClick()))
     End Sub
 
     <Fact>
@@ -168,7 +168,7 @@ Public Class JobTests
     <Fact>
     Public Sub Job09_CustomColourIsRegisteredSavedAndDeleted()
         Dim f = Start()
-        f.ToolStripLabel2.PerformClick()
+        f.tslCustomColor.PerformClick()
         f.nudR.Value = 10
         f.nudG.Value = 20
         f.nudB.Value = 30
@@ -216,7 +216,7 @@ Public Class JobTests
     <Fact>
     Public Sub Job11_PixelInformationShowsTheGridAroundTheMarker()
         Dim f = StartWithRedMarker()
-        f.ToolStripLabel6.PerformClick()
+        f.tslGetPixcelInfo.PerformClick()
         Assert.Equal(Red200, f.lblPx22.BackColor)
         Assert.Equal("0", f.lblPx22.Text)
         f.rbxTypeHex.Checked = True
@@ -235,7 +235,7 @@ Public Class JobTests
     <Fact>
     Public Sub Job12_PixelTableIsCopiedToTheClipboard()
         Dim f = StartWithRedMarker()
-        f.ToolStripLabel6.PerformClick()
+        f.tslGetPixcelInfo.PerformClick()
         Dim p = f.infoPicture1.posCenter
         f.btnSendInfoPixcel.PerformClick()
         Dim rows = Clipboard.GetText().Split({vbCrLf}, StringSplitOptions.RemoveEmptyEntries)
@@ -260,7 +260,7 @@ Public Class JobTests
         f.btnDispCh2.PerformClick()
         Forms.Form3.Location = New Point(700, 500)
         Settle()
-        f.ToolStripLabel1.PerformClick()
+        f.tslSaveImg.PerformClick()
         f.cbxSaveImgCh2.Checked = True
         f.btnSaveImg.PerformClick()
         For Each saved In {New With {.Name = "img_Ch1.jpg", .Col = Red200}, New With {.Name = "img_Ch2.jpg", .Col = Color.FromArgb(0, 0, 200)}}
@@ -279,7 +279,7 @@ Public Class JobTests
     <Fact>
     Public Sub Job14_HelpShowsNameVersionAndContact()
         Dim f = Start()
-        Assert.Equal("DaTool+" & vbCrLf & "Ver.0.1" & vbCrLf & "author@mail.example", Answer(Sub() f.ToolStripLabel4.PerformClick()))
+        Assert.Equal("DaTool+" & vbCrLf & "Ver.0.1" & vbCrLf & "author@mail.example", Answer(Sub() f.tslHelp.PerformClick()))
     End Sub
 
 End Class
