@@ -1,4 +1,3 @@
-Imports System.Data.OleDb
 Imports System.Text
 
 Partial Public Class Form1

@@ -269,10 +269,10 @@ Partial Public Class Form1
             Call dispHSV2RGB(tmpHSV, tmpRGB)
 
             If rbtnCh1.Checked Then
-                infoPicture1.col = Color.FromArgb(Convert.ToInt32(tmpRGB.R), Convert.ToInt32(tmpRGB.G), Convert.ToInt32(tmpRGB.B))
+                infoPicture1.col = Color.FromArgb(tmpRGB.R, tmpRGB.G, tmpRGB.B)
                 infoPicture1.hsv = tmpHSV
             ElseIf rbtnCh2.Checked Then
-                infoPicture2.col = Color.FromArgb(Convert.ToInt32(tmpRGB.R), Convert.ToInt32(tmpRGB.G), Convert.ToInt32(tmpRGB.B))
+                infoPicture2.col = Color.FromArgb(tmpRGB.R, tmpRGB.G, tmpRGB.B)
                 infoPicture2.hsv = tmpHSV
             End If
         End If
@@ -302,10 +302,10 @@ Partial Public Class Form1
             tmpHsv.V = Convert.ToInt16(nudV.Value)
             Call dispHSV2RGB(tmpHsv, tmpRGB)
             If rbtnCh1.Checked Then
-                infoPicture1.col = Color.FromArgb(Convert.ToInt32(tmpRGB.R), Convert.ToInt32(tmpRGB.G), Convert.ToInt32(tmpRGB.B))
+                infoPicture1.col = Color.FromArgb(tmpRGB.R, tmpRGB.G, tmpRGB.B)
                 infoPicture1.hsv = tmpHsv
             ElseIf rbtnCh2.Checked Then
-                infoPicture2.col = Color.FromArgb(Convert.ToInt32(tmpRGB.R), Convert.ToInt32(tmpRGB.G), Convert.ToInt32(tmpRGB.B))
+                infoPicture2.col = Color.FromArgb(tmpRGB.R, tmpRGB.G, tmpRGB.B)
                 infoPicture2.hsv = tmpHsv
             End If
         End If
@@ -334,10 +334,10 @@ Partial Public Class Form1
             tmpHsv.V = Convert.ToInt16(nudV.Value)
             Call dispHSV2RGB(tmpHsv, tmpRGB)
             If rbtnCh1.Checked Then
-                infoPicture1.col = Color.FromArgb(Convert.ToInt32(tmpRGB.R), Convert.ToInt32(tmpRGB.G), Convert.ToInt32(tmpRGB.B))
+                infoPicture1.col = Color.FromArgb(tmpRGB.R, tmpRGB.G, tmpRGB.B)
                 infoPicture1.hsv = tmpHsv
             ElseIf rbtnCh2.Checked Then
-                infoPicture2.col = Color.FromArgb(Convert.ToInt32(tmpRGB.R), Convert.ToInt32(tmpRGB.G), Convert.ToInt32(tmpRGB.B))
+                infoPicture2.col = Color.FromArgb(tmpRGB.R, tmpRGB.G, tmpRGB.B)
                 infoPicture2.hsv = tmpHsv
             End If
         End If

@@ -1,5 +1,4 @@
 Imports System.IO
-Imports System.Buffer
 Imports System.Security.Cryptography
 Imports System.Text
 
@@ -209,7 +208,7 @@ Partial Public Class Form1
         lblPx(23) = lblPx34
         lblPx(24) = lblPx44
 
-        For lp = 0 To 24 Step 1
+        For lp = 0 To lblPx.Length - 1
             lblPx(lp).Text = ""
         Next
 
@@ -293,10 +292,10 @@ Partial Public Class Form1
                 Next
                 ' Index offset + 2 is the middle column of the first sampled row, used for the
                 ' centre X. Size 5 reads index 2 and size 25 reads index 12.
-                lblPxPosX.Text = "[" + "X:" + InfoPixcel_Ch1(offset + 2).POS.X.ToString(strType) + "]"
+                lblPxPosX.Text = "[X:" + InfoPixcel_Ch1(offset + 2).POS.X.ToString(strType) + "]"
                 ' MatrixSize * (offset + 2) is the first sample of the middle row, used for the
                 ' centre Y. Size 25 reads 25 * 12 = 300.
-                lblPxPosY.Text = "[" + "Y:" + InfoPixcel_Ch1(InfoPixcel_MatrixSize * (offset + 2)).POS.Y.ToString(strType) + "]"
+                lblPxPosY.Text = "[Y:" + InfoPixcel_Ch1(InfoPixcel_MatrixSize * (offset + 2)).POS.Y.ToString(strType) + "]"
             ElseIf (Ch2) Then
 
                 For m_lp = 0 To 4
@@ -326,8 +325,8 @@ Partial Public Class Form1
                     Next
                     num_lp = num_lp + offset
                 Next
-                lblPxPosX.Text = "[" + "X:" + InfoPixcel_Ch2(offset + 2).POS.X.ToString(strType) + "]"
-                lblPxPosY.Text = "[" + "Y:" + InfoPixcel_Ch2(InfoPixcel_MatrixSize * (offset + 2)).POS.Y.ToString(strType) + "]"
+                lblPxPosX.Text = "[X:" + InfoPixcel_Ch2(offset + 2).POS.X.ToString(strType) + "]"
+                lblPxPosY.Text = "[Y:" + InfoPixcel_Ch2(InfoPixcel_MatrixSize * (offset + 2)).POS.Y.ToString(strType) + "]"
 
             End If
         Catch ex As Exception
@@ -825,9 +824,7 @@ Partial Public Class Form1
             encryptor.Dispose()
 
             '返信用 暗号化された文字列を作成する'
-            Dim encryptedString As String = System.Convert.ToBase64String(encBytes)
-
-            Return encryptedString
+            Return System.Convert.ToBase64String(encBytes)
         Catch ex As Exception
             ' Callers receive "" on any failure, including a failed key derivation.
             Return ""

@@ -61,14 +61,11 @@ Partial Public Class Form1
         ' The writer is opened outside the Try, so a bad or locked path throws to the caller
         ' instead of returning False.
         Dim sW As New StreamWriter(path, False, Encoding.GetEncoding("Shift_Jis"))
-        Dim sB As New System.Text.StringBuilder
 
         Try
-            sB.Append(EncryptString(str, password))
-
             ' WriteLine adds a line break after the Base64 text; FromBase64String ignores white
             ' space, so loading still works.
-            sW.WriteLine(sB)
+            sW.WriteLine(EncryptString(str, password))
             sW.Close()
 
         Catch ex As Exception
@@ -178,8 +175,6 @@ Partial Public Class Form1
                         If 3 < strs.Length Then
                             If "" <> strs(2) Then
                                 j += 1
-                            Else
-                                j += 0
                             End If
                         End If
                 End Select
@@ -194,7 +189,6 @@ Partial Public Class Form1
                 ErrorMes = "既に、カスタムデータは読み出されています。"
                 loadColorData_expand = False
                 Exit Function
-            Else
             End If
 
             If Org Then

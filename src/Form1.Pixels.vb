@@ -48,12 +48,9 @@ Partial Public Class Form1
             ' TextChanged, which computes the delta from posCenter.
             infoPicture1.posCenter.Y -= 1
             tbxPosCh1Y.Text = infoPicture1.posCenter.Y
-            Dim locationCh1 As Point
             ' Form2 moves by the same single pixel as posCenter, so the window position and the
             ' centre stay a fixed distance apart.
-            locationCh1.X = Form2.Location.X
-            locationCh1.Y = Form2.Location.Y - 1
-            Form2.Location = New Point(locationCh1.X, locationCh1.Y)
+            Form2.Location = New Point(Form2.Location.X, Form2.Location.Y - 1)
 
             If (exeMode.getPicxelInfo) Then Call getPixcelInfo(InfoPixcel_MatrixSize)
 
@@ -67,10 +64,7 @@ Partial Public Class Form1
 
             infoPicture1.posCenter.X += 1
             tbxPosCh1X.Text = infoPicture1.posCenter.X
-            Dim locationCh1 As Point
-            locationCh1.X = Form2.Location.X + 1
-            locationCh1.Y = Form2.Location.Y
-            Form2.Location = New Point(locationCh1.X, locationCh1.Y)
+            Form2.Location = New Point(Form2.Location.X + 1, Form2.Location.Y)
 
             If exeMode.getPicxelInfo Then Call getPixcelInfo(InfoPixcel_MatrixSize)
 
@@ -84,10 +78,7 @@ Partial Public Class Form1
 
             infoPicture1.posCenter.Y += 1
             tbxPosCh1Y.Text = infoPicture1.posCenter.Y
-            Dim locationCh1 As Point
-            locationCh1.X = Form2.Location.X
-            locationCh1.Y = Form2.Location.Y + 1
-            Form2.Location = New Point(locationCh1.X, locationCh1.Y)
+            Form2.Location = New Point(Form2.Location.X, Form2.Location.Y + 1)
 
             If exeMode.getPicxelInfo Then Call getPixcelInfo(InfoPixcel_MatrixSize)
 
@@ -101,10 +92,7 @@ Partial Public Class Form1
 
             infoPicture1.posCenter.X -= 1
             tbxPosCh1X.Text = infoPicture1.posCenter.X
-            Dim locationCh1 As Point
-            locationCh1.X = Form2.Location.X - 1
-            locationCh1.Y = Form2.Location.Y
-            Form2.Location = New Point(locationCh1.X, locationCh1.Y)
+            Form2.Location = New Point(Form2.Location.X - 1, Form2.Location.Y)
 
             If exeMode.getPicxelInfo Then Call getPixcelInfo(InfoPixcel_MatrixSize)
 
@@ -119,10 +107,7 @@ Partial Public Class Form1
             ' Same steps as for Ch1, with Form3 as the Ch2 marker window.
             infoPicture2.posCenter.Y -= 1
             tbxPosCh2Y.Text = infoPicture2.posCenter.Y
-            Dim locationCh2 As Point
-            locationCh2.X = Form3.Location.X
-            locationCh2.Y = Form3.Location.Y - 1
-            Form3.Location = New Point(locationCh2.X, locationCh2.Y)
+            Form3.Location = New Point(Form3.Location.X, Form3.Location.Y - 1)
 
 
             If exeMode.getPicxelInfo Then Call getPixcelInfo(InfoPixcel_MatrixSize)
@@ -136,10 +121,7 @@ Partial Public Class Form1
 
             infoPicture2.posCenter.X += 1
             tbxPosCh2X.Text = infoPicture2.posCenter.X
-            Dim locationCh2 As Point
-            locationCh2.X = Form3.Location.X + 1
-            locationCh2.Y = Form3.Location.Y
-            Form3.Location = New Point(locationCh2.X, locationCh2.Y)
+            Form3.Location = New Point(Form3.Location.X + 1, Form3.Location.Y)
 
             If exeMode.getPicxelInfo Then Call getPixcelInfo(InfoPixcel_MatrixSize)
 
@@ -154,10 +136,7 @@ Partial Public Class Form1
 
             infoPicture2.posCenter.Y += 1
             tbxPosCh2Y.Text = infoPicture2.posCenter.Y
-            Dim locationCh2 As Point
-            locationCh2.X = Form3.Location.X
-            locationCh2.Y = Form3.Location.Y + 1
-            Form3.Location = New Point(locationCh2.X, locationCh2.Y)
+            Form3.Location = New Point(Form3.Location.X, Form3.Location.Y + 1)
 
             If exeMode.getPicxelInfo Then Call getPixcelInfo(InfoPixcel_MatrixSize)
 
@@ -171,10 +150,7 @@ Partial Public Class Form1
 
             infoPicture2.posCenter.X -= 1
             tbxPosCh2X.Text = infoPicture2.posCenter.X
-            Dim locationCh2 As Point
-            locationCh2.X = Form3.Location.X - 1
-            locationCh2.Y = Form3.Location.Y
-            Form3.Location = New Point(locationCh2.X, locationCh2.Y)
+            Form3.Location = New Point(Form3.Location.X - 1, Form3.Location.Y)
 
             If exeMode.getPicxelInfo Then Call getPixcelInfo(InfoPixcel_MatrixSize)
 
@@ -228,7 +204,7 @@ Partial Public Class Form1
     ''' hold at least matrixSize squared entries: 25 for size 5, 625 for size 25.
     ''' </summary>
     Public Sub getPixcelInfo(matrixSize As Short)
-        Dim matrixHalf, x, y As Short
+        Dim matrixHalf, y As Short
         ' Uses floating division, then converts to Short with round-half-to-even. Size 5 gives 2
         ' (offsets -2..2) and 25 gives 12. An even size such as 6 gives 2.5, which rounds to 2, so
         ' the grid is still odd-sized.
@@ -321,7 +297,7 @@ Partial Public Class Form1
         End If
 
         Try
-            Dim x, y As Short
+            Dim y As Short
             If Me.GetImg Then
                 Dim bmp As Bitmap = pbxImg.Image
                 y = 0
@@ -358,7 +334,7 @@ Partial Public Class Form1
 
                 Call dispPxData(rbxInfoPx_Ch1.Checked, rbxInfoPx_Ch2.Checked, rbxInfoPx_X.Checked, rbxInfoPx_Y.Checked, rbxInfoPx_R.Checked, rbxInfoPx_G.Checked, rbxInfoPx_B.Checked)
             Else
-                For y = 0 To 24
+                For y = 0 To lblPx.Length - 1
                     lblPx(y).Text = ""
                     lblPx(y).BackColor = SystemColors.Control
                 Next
@@ -461,11 +437,7 @@ Partial Public Class Form1
     Public Sub SaveImg1(ByRef bmp As Bitmap, ByVal path As String, ByVal imgNo As Short)
         Try
 
-            Dim posTmp As Point
-            posTmp.X = Form2.Location.X
-            posTmp.Y = Form2.Location.Y
-
-            Dim rect As New Rectangle(posTmp.X, posTmp.Y, infoPicture1.sizePicture.Width, infoPicture1.sizePicture.Height)
+            Dim rect As New Rectangle(Form2.Location.X, Form2.Location.Y, infoPicture1.sizePicture.Width, infoPicture1.sizePicture.Height)
             ' Bitmap.Clone throws OutOfMemoryException when rect lies partly outside the capture.
             ' The Catch then tells the user that no file is written.
             Using bmpTmp As Bitmap = bmp.Clone(rect, bmp.PixelFormat)
@@ -498,11 +470,7 @@ Partial Public Class Form1
     Public Sub SaveImg2(ByRef bmp As Bitmap, ByVal path As String, ByVal imgNo As Short)
         Try
 
-            Dim posTmp As Point
-            posTmp.X = Form3.Location.X
-            posTmp.Y = Form3.Location.Y
-
-            Dim rect As New Rectangle(posTmp.X, posTmp.Y, infoPicture2.sizePicture.Width, infoPicture2.sizePicture.Height)
+            Dim rect As New Rectangle(Form3.Location.X, Form3.Location.Y, infoPicture2.sizePicture.Width, infoPicture2.sizePicture.Height)
             Using bmpTmp As Bitmap = bmp.Clone(rect, bmp.PixelFormat)
 
                 Select Case lbxFileFormat.SelectedIndex
