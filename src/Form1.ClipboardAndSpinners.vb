@@ -310,12 +310,12 @@ Partial Public Class Form1
 
         trigger.nudH = True
 
-        If trigger.lbxInfoColor = True Then GoTo SEVERALZONE
-        If trigger.rbtnCh1 = True Or trigger.rbtnCh2 = True Then GoTo SEVERALZONE
+        If trigger.lbxInfoColor = True Then GoTo FINISH
+        If trigger.rbtnCh1 = True Or trigger.rbtnCh2 = True Then GoTo FINISH
 
         ' While an RGB handler is updating, no conversion is done. The GoTo still reaches
-        ' SEVERALZONE so that nudH is enabled again and its flag is cleared.
-        If trigger.nudR = True Or trigger.nudG = True Or trigger.nudB = True Then GoTo SEVERALZONE
+        ' FINISH so that nudH is enabled again and its flag is cleared.
+        If trigger.nudR = True Or trigger.nudG = True Or trigger.nudB = True Then GoTo FINISH
 
         lbxColor.ClearSelected()
         lblMunsell.Text = ""
@@ -354,7 +354,7 @@ Partial Public Class Form1
 
 ' Every path after the flag is set ends here. If the flag is left set, the H, S and V handlers
 ' never respond again.
-SEVERALZONE:
+FINISH:
         nudH.Enabled = True
 
         trigger.nudH = False
@@ -370,10 +370,10 @@ SEVERALZONE:
 
         trigger.nudS = True
 
-        If trigger.lbxInfoColor = True Then GoTo SEVERALZONE
-        If trigger.rbtnCh1 = True Or trigger.rbtnCh2 = True Then GoTo SEVERALZONE
+        If trigger.lbxInfoColor = True Then GoTo FINISH
+        If trigger.rbtnCh1 = True Or trigger.rbtnCh2 = True Then GoTo FINISH
 
-        If trigger.nudR = True Or trigger.nudG = True Or trigger.nudB = True Then GoTo SEVERALZONE
+        If trigger.nudR = True Or trigger.nudG = True Or trigger.nudB = True Then GoTo FINISH
 
         lbxColor.ClearSelected()
         lblMunsell.Text = ""
@@ -395,7 +395,7 @@ SEVERALZONE:
             infoPicture2.hsv = tmpHSV
         End If
 
-SEVERALZONE:
+FINISH:
         nudS.Enabled = True
 
         trigger.nudS = False
@@ -411,10 +411,10 @@ SEVERALZONE:
 
         trigger.nudV = True
 
-        If trigger.lbxInfoColor = True Then GoTo SEVERALZONE
-        If trigger.rbtnCh1 = True Or trigger.rbtnCh2 = True Then GoTo SEVERALZONE
+        If trigger.lbxInfoColor = True Then GoTo FINISH
+        If trigger.rbtnCh1 = True Or trigger.rbtnCh2 = True Then GoTo FINISH
 
-        If trigger.nudR = True Or trigger.nudG = True Or trigger.nudB = True Then GoTo SEVERALZONE
+        If trigger.nudR = True Or trigger.nudG = True Or trigger.nudB = True Then GoTo FINISH
 
         lbxColor.ClearSelected()
         lblMunsell.Text = ""
@@ -435,7 +435,7 @@ SEVERALZONE:
             infoPicture2.col = Color.FromArgb(tmpRGB.R, tmpRGB.G, tmpRGB.B)
             infoPicture2.hsv = tmpHSV
         End If
-SEVERALZONE:
+FINISH:
         nudV.Enabled = True
 
         trigger.nudV = False
