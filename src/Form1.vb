@@ -24,15 +24,10 @@ Partial Public Class Form1
     Public infoColor_Custom_Title As String
 
 
-    ''' <summary>
-    ''' Declared without WithEvents, so Handles clauses cannot bind to this control's events; any
-    ''' handler must be attached with AddHandler.
-    ''' </summary>
     Dim nudBusy As BusyUpDown
     Public trigger As TriggerFlags
     ''' <summary>
-    ''' Like the pixel arrays below, this is Nothing until assigned, so it cannot be read before it
-    ''' is filled.
+    ''' Nothing until systemInit fills it with the 25 grid labels.
     ''' </summary>
     Private lblPx() As Label
     ''' <summary>
@@ -81,9 +76,8 @@ Partial Public Class Form1
 
     Friend WithEvents NotifyIcon1 As NotifyIcon
     ''' <summary>
-    ''' These six are declared as NumUD, while the R/G/B/H/S/V controls with the z suffix above are
-    ''' plain NumericUpDown, so the two sets are not interchangeable in code typed against either
-    ''' class.
+    ''' The R/G/B/H/S/V spinners in use are NumUD, which ignore the mouse wheel; the nudRz to nudVz
+    ''' controls are plain NumericUpDown, placed outside the window.
     ''' </summary>
     Friend WithEvents nudR As NumUD
     Friend WithEvents nudG As NumUD
